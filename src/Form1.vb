@@ -129,7 +129,10 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub Form1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
+    ''' <summary>
+    ''' Runs on the press, since MouseUp, which draws pts, comes before MouseClick.
+    ''' </summary>
+    Private Sub Form1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         Try
             If Not DrawingMode = DrawMode.SpiralDrawing Then Exit Sub
             curX = e.X
@@ -154,6 +157,7 @@ Public Class Form1
                     curLine = New LineShape()
                     sContainer.Shapes.Add(curLine)
                 Case DrawMode.crop
+                    rect = Rectangle.Empty
                     curRec = New RectangleShape()
                     sContainer.Shapes.Add(curRec)
             End Select
@@ -169,6 +173,42 @@ Public Class Form1
 
     End Sub
 
+
+    ''' <summary>
+    ''' While a crop drag is under way, keeps the dotted rectangle on the rectangle from the press
+    ''' point to the mouse, and sets rect to it in screen coordinates for CropImage.
+    ''' </summary>
+    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Try
+            If Not (mDrawing And DrawingMode = DrawMode.crop) Then Exit Sub
+            Dim selection As Rectangle = Rectangle.FromLTRB(Math.Min(mX1, e.X), Math.Min(mY1, e.Y), Math.Max(mX1, e.X), Math.Max(mY1, e.Y))
+            DrawaRectangle(selection.X, selection.Y, selection.Width, selection.Height)
+            rect = RectangleToScreen(selection)
+        Catch ex As Exception
+            ReportError("Form1 MouseMove  line: " & Erl() & " ", ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fills pts with a golden spiral around (curX, curY): the radius starts at size and grows by
+    ''' phi each quarter turn (r = size * e ^ (b * angle)). Once a point would leave the screen, it
+    ''' and the rest repeat the last point on the screen.
+    ''' </summary>
+    Private Sub CreateGoldenPoints(ByVal size As Long)
+        Dim b As Double = Math.Log(phi) / (Pi / 2)
+        Dim last As New Point(curX, curY)
+        Dim onScreen As Boolean = True
+        For i As Integer = 0 To pts.GetUpperBound(0)
+            If onScreen Then
+                Dim angle As Double = i * Pi / 500
+                r = size * e ^ (b * angle)
+                Dim p As New Point(curX + r * Math.Cos(angle), curY - r * Math.Sin(angle))
+                onScreen = MyScreen.Contains(p)
+                If onScreen Then last = p
+            End If
+            pts(i) = last
+        Next
+    End Sub
 
     Private Function SnapShot() As Image
         SnapShot = DesktopSnapshot()
@@ -474,7 +514,9 @@ Public Class Form1
     Private Sub TrackBar1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar1.ValueChanged
         Try
             SpiralSize = TrackBar1.Value
-            My.Settings.SprialSize = SpiralSize
+            ' Mono raises ValueChanged while InitializeComponent sets the range, before any handle
+            ' exists; only later changes are saved.
+            If IsHandleCreated Then My.Settings.SprialSize = SpiralSize
         Catch ex As Exception
             ReportError("Form1 TrackBar1_ValueChanged  line: " & Erl() & " ", ex)
         End Try
@@ -674,11 +716,11 @@ Public Class Form1
         Try
             DrawingMode = DrawMode.Circles
             My.Settings.DrawingMode = DrawingMode
-            MyPen.Color = My.Settings.SimpleLineColor
-            MyPen.Width = IIf(My.Settings.ThickSimpleLines, 2, 1)
+            MyPen.Color = My.Settings.SpiralColor
+            MyPen.Width = IIf(My.Settings.ThickSpiral, 2, 1)
 
         Catch ex As Exception
-            ReportError("Form1 btnLine_Click  line: " & Erl() & " ", ex)
+            ReportError("Form1 btnCircle_Click  line: " & Erl() & " ", ex)
         End Try
 
     End Sub

@@ -1,0 +1,6 @@
+''' <summary>
+''' A plain "please wait" window.
+''' </summary>
+Public Class formWait
+
+End Class
