@@ -46,7 +46,7 @@ Partial Class Form1
         Me.UndoLastZoomMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.btnCrop = New System.Windows.Forms.ToolStripButton
         Me.toolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolStripSplitButton1 = New System.Windows.Forms.ToolStripSplitButton
+        Me.ToolStripSplitButton1 = New System.Windows.Forms.ToolStripDropDownButton
         Me.ThickSimpleLinesMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.ThickTrendLinesMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.ThickSpiralMenu = New System.Windows.Forms.ToolStripMenuItem
@@ -432,7 +432,7 @@ Partial Class Form1
     Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents toolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents ThickSimpleLinesMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ThickTrendLinesMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ThickSpiralMenu As System.Windows.Forms.ToolStripMenuItem
