@@ -38,7 +38,10 @@ Namespace WindowsApi
             Return True
         End Function
 
-        ''' <summary>A window is painted first, so that its DC shows the window itself, not a dialog just closed over it.</summary>
+        ''' <summary>
+        ''' A window is repainted first, so that its DC shows the window itself, not a dialog just
+        ''' closed over it.
+        ''' </summary>
         Public Function GetWindowDC(ByVal hWnd As IntPtr) As IntPtr
             Dim c As Control = Control.FromHandle(hWnd)
             If c IsNot Nothing Then

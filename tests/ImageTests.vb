@@ -41,10 +41,11 @@ Public Class ImageTests
         Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
         Dim extensions As String() = {"bmp", "gif", "jpg", "tif"}
         For index As Integer = 0 To 3
-            Dim file As String = IO.Path.Combine(folder, "chart." & extensions(index))
+            Dim kind As Integer = index
+            Dim file As String = IO.Path.Combine(folder, "chart." & extensions(kind))
             WhenDialogOpens(Sub(dialog)
                                 Dim boxes As ComboBox() = dialog.Controls.OfType(Of ComboBox)().ToArray()
-                                boxes(0).SelectedIndex = index
+                                boxes(0).SelectedIndex = kind
                                 boxes(1).Text = file
                                 Find(Of Button)(dialog, "Save").PerformClick()
                             End Sub)
@@ -52,7 +53,10 @@ Public Class ImageTests
             Using saved As New Bitmap(file)
                 Assert.Equal(chart.ClientSize, saved.Size)
                 Dim onLine As Color = saved.GetPixel(200, 150)
-                Assert.True(onLine.B > onLine.R + 60 AndAlso onLine.B > onLine.G + 60, extensions(index) & ": " & onLine.ToString())
+                Assert.True(onLine.B > onLine.R + 60 AndAlso onLine.B > onLine.G + 60, extensions(kind) & ": " & onLine.ToString())
+                ' The save dialog stood over the middle of the window and must not be in the image.
+                Dim middle As Color = saved.GetPixel(saved.Width \ 2, saved.Height \ 2)
+                Assert.True(Math.Min(middle.R, Math.Min(middle.G, middle.B)) > 230, extensions(kind) & ": " & middle.ToString())
             End Using
         Next
 

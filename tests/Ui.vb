@@ -77,8 +77,10 @@ Friend Module Ui
     Friend Sub WhenDialogOpens(ByVal answer As Action(Of Form))
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
+                               Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)
+                               If dialog Is Nothing Then Return
                                t.Stop()
-                               answer(Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Modal))
+                               answer(dialog)
                            End Sub
         t.Start()
     End Sub
