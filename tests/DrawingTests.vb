@@ -80,8 +80,4 @@ Public Class DrawingTests
             End Using
         Next
     End Sub
-
-    Friend Shared Function Pixels(ByVal image As Bitmap) As IEnumerable(Of Integer)
-        Return From x In Enumerable.Range(0, image.Width), y In Enumerable.Range(0, image.Height) Select image.GetPixel(x, y).ToArgb()
-    End Function
 End Class

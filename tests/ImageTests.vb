@@ -22,8 +22,8 @@ Public Class ImageTests
 
         Assert.Single(Drawn(chart))
         Dim zoomed As Bitmap = Assert.IsType(Of Bitmap)(chart.BackgroundImage)
-        Assert.Equal(DrawingTests.Pixels(expected), DrawingTests.Pixels(zoomed))
-        Assert.Contains(Color.Blue.ToArgb(), DrawingTests.Pixels(zoomed))
+        Assert.Equal(Pixels(expected), Pixels(zoomed))
+        Assert.Contains(Color.Blue.ToArgb(), Pixels(zoomed))
 
         Drag(chart, 50, 50, 50, 50)
         Assert.Same(zoomed, chart.BackgroundImage)

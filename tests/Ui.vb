@@ -89,6 +89,10 @@ Friend Module Ui
         Return dialog.Controls.OfType(Of T)().First(Function(c) c.Text = text)
     End Function
 
+    Friend Function Pixels(ByVal image As Bitmap) As IEnumerable(Of Integer)
+        Return From x In Enumerable.Range(0, image.Width), y In Enumerable.Range(0, image.Height) Select image.GetPixel(x, y).ToArgb()
+    End Function
+
     Friend Function Grab(ByVal f As Form, ByVal area As Rectangle) As Bitmap
         Dim image As New Bitmap(area.Width, area.Height)
         Using g As Graphics = Graphics.FromImage(image)
