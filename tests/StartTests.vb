@@ -55,6 +55,7 @@ Public Class StartTests
         Assert.Equal(9, reopened.TrackBar1.Value)
         Assert.True(reopened.ThickTrendLinesMenu.Checked)
         Assert.Equal(Color.Purple, reopened.TrendLineColorMenu.ForeColor)
+        Assert.Equal(Color.Blue, reopened.SimpleLineColorMenu.ForeColor)
         Drag(reopened, 100, 100, 300, 300)
         Assert.Equal(6, Drawn(reopened).Count)
         Assert.All(Drawn(reopened), Sub(s) Assert.Equal(2, s.BorderWidth))
