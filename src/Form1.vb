@@ -103,12 +103,12 @@ Public Class Form1
                 TrendLineColorMenu.ForeColor = .TrendLineColor
                 SimpleLineColorMenu.ForeColor = .SimpleLineColor
 
-                ' Spiral and crop modes leave MyPen unchanged.
+                ' Crop mode leaves MyPen unchanged.
                 Select Case .DrawingMode
                     Case DrawMode.LineDrawing
                         MyPen.Color = .SimpleLineColor
                         MyPen.Width = IIf(My.Settings.ThickSimpleLines, 2, 1)
-                    Case DrawMode.Circles
+                    Case DrawMode.Circles, DrawMode.SpiralDrawing
                         MyPen.Color = .SpiralColor
                         MyPen.Width = IIf(My.Settings.ThickSpiral, 2, 1)
                     Case DrawMode.TrendDrawing
@@ -383,7 +383,9 @@ Public Class Form1
                 Case DrawMode.SpiralDrawing
                     ' Drawn straight onto the form rather than added as a shape. It is not
                     ' undoable and disappears on the next repaint.
-                    Me.CreateGraphics.DrawCurve(MyPen, pts)
+                    Using g As Graphics = Me.CreateGraphics
+                        g.DrawCurve(MyPen, pts)
+                    End Using
                 Case DrawMode.crop
                     ' Removes the dotted rectangle added at MouseDown, which is expected to be the
                     ' last shape, before the screen is copied.
@@ -436,6 +438,7 @@ Public Class Form1
             ReleaseDC(Me.Handle, d)
             '//create new windows image
             DesktopSnapshot = Bitmap.FromHbitmap(b)
+            DeleteObject(b)
 
 
         Catch ex As Exception
@@ -484,25 +487,18 @@ Public Class Form1
             ' the zoom.
             Me.BackgroundImage = objBmp
             objGraphics.ReleaseHdc(gDCb)
-            ReleaseDC(desktopHWnd, gDC)
-            ReleaseDC(desktopHWnd, desktopDC)
 
             g.ReleaseHdc(newDC)
-            DeleteDC(hDC)
-            DeleteDC(gDC)
-            DeleteDC(desktopDC)
-            DeleteDC(newDC)
-            DeleteDC(gDCb)
         Catch ex As Exception
             ReportError("Form1 CropImage  line: " & Erl() & " ", ex)
         Finally
             ReleaseDC(desktopHWnd, gDC)
             ReleaseDC(desktopHWnd, desktopDC)
             DeleteDC(hDC)
-            DeleteDC(gDC)
-            DeleteDC(desktopDC)
-            DeleteDC(newDC)
-            DeleteDC(gDCb)
+            DeleteObject(mDCbmp)
+            CImg.Dispose()
+            objGraphics.Dispose()
+            g.Dispose()
         End Try
 
     End Sub
@@ -625,9 +621,8 @@ Public Class Form1
 
                 ' Show the dialog and get result. 
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    ' The snapshot is taken only on the first save. Later saves in this session
-                    ' write that same image.
-                    If IsNothing(m_BufferBitmap) Then m_BufferBitmap = CType(SnapShot(), Bitmap)
+                    ' Each save takes a new snapshot, so it holds what the chart shows now.
+                    m_BufferBitmap = CType(SnapShot(), Bitmap)
                     ' FilterIndex is 1-based and follows the order of the Filter string.
                     Select Case SaveFileDialog1.FilterIndex
                         Case 1
@@ -649,7 +644,7 @@ Public Class Form1
 
     Private Sub FeedbackMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeedbackMenu.Click
         Me.WindowState = FormWindowState.Minimized
-        Process.Start("http://www.chartsoftware.example/feedback.aspx?Product=" & Me.ProductName & " " & My.Application.Info.Version.Major & "." & CType(My.Application.Info.Version.MinorRevision, Int32))
+        Process.Start("http://www.chartsoftware.example/feedback.aspx?Product=" & Me.ProductName & " " & My.Application.Info.Version.Major & "." & CType(My.Application.Info.Version.Minor, Int32))
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
@@ -657,7 +652,7 @@ Public Class Form1
             Me.PrintForm1.Print()
         Catch ex As Exception
             Me.Close()
-            Debug.Print(ex.Message)
+            ReportError("Form1 btnPrint_Click  line: " & Erl() & " ", ex)
         Finally
             ' The form closes after a print attempt whether the print succeeded or failed.
             Me.Close()

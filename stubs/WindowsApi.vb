@@ -84,6 +84,15 @@ Namespace WindowsApi
             Return True
         End Function
 
+        <DllImport("gdiplus")>
+        Private Function GdipDisposeImage(ByVal image As IntPtr) As Integer
+        End Function
+
+        ''' <summary>Frees a bitmap from CreateCompatibleBitmap, which under Mono is a GDI+ image.</summary>
+        Public Function DeleteObject(ByVal hObject As IntPtr) As Boolean
+            Return GdipDisposeImage(hObject) = 0
+        End Function
+
         Public Function DeleteDC(ByVal hdc As IntPtr) As Boolean
             Return contexts.Remove(hdc)
         End Function

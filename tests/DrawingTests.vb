@@ -69,14 +69,14 @@ Public Class DrawingTests
     End Sub
 
     <Fact>
-    Public Sub SavedSpiralModeDrawsTheCurveAroundTheClick()
+    Public Sub SavedSpiralModeDrawsTheCurveAroundTheClickInTheArcColour()
         Settings.DrawingMode = 2
         Dim chart As Form1 = OpenChart()
         Drag(chart, 400, 300, 400, 300)
         ' Size 4: r = 4 at angle 0, 8 a quarter turn on, 64 a whole turn on.
         For Each p As Point In {New Point(404, 300), New Point(400, 292), New Point(464, 300)}
             Using area As Bitmap = Grab(chart, New Rectangle(p.X - 2, p.Y - 2, 5, 5))
-                Assert.True(Pixels(area).Contains(Color.Blue.ToArgb()), "no curve at " & p.ToString())
+                Assert.True(Pixels(area).Contains(Settings.SpiralColor.ToArgb()), "no curve at " & p.ToString())
             End Using
         Next
     End Sub

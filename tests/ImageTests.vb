@@ -35,14 +35,15 @@ Public Class ImageTests
     End Sub
 
     <Fact>
-    Public Sub SaveWritesTheWindowInEachFormatAndCancelWritesNothing()
+    Public Sub EachSaveWritesTheWindowAsItIsInItsFormatAndCancelWritesNothing()
         Dim chart As Form1 = OpenChart()
-        Drag(chart, 100, 150, 300, 150)
         Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
         Dim extensions As String() = {"bmp", "gif", "jpg", "tif"}
         For index As Integer = 0 To 3
             Dim kind As Integer = index
             Dim file As String = IO.Path.Combine(folder, "chart." & extensions(kind))
+            ' A line drawn since the last save must be in this save's image.
+            Drag(chart, 100, 150 + 20 * kind, 300, 150 + 20 * kind)
             WhenDialogOpens(Sub(dialog)
                                 Dim boxes As ComboBox() = dialog.Controls.OfType(Of ComboBox)().ToArray()
                                 boxes(0).SelectedIndex = kind
@@ -52,7 +53,7 @@ Public Class ImageTests
             chart.btnSave.PerformClick()
             Using saved As New Bitmap(file)
                 Assert.Equal(chart.ClientSize, saved.Size)
-                Dim onLine As Color = saved.GetPixel(200, 150)
+                Dim onLine As Color = saved.GetPixel(200, 150 + 20 * kind)
                 Assert.True(onLine.B > onLine.R + 60 AndAlso onLine.B > onLine.G + 60, extensions(kind) & ": " & onLine.ToString())
                 ' The save dialog stood over the middle of the window and must not be in the image.
                 Dim middle As Color = saved.GetPixel(saved.Width \ 2, saved.Height \ 2)
