@@ -46,7 +46,7 @@ Partial Class Form1
         Me.UndoLastZoomMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.btnCrop = New System.Windows.Forms.ToolStripButton
         Me.toolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolStripSplitButton1 = New System.Windows.Forms.ToolStripDropDownButton
+        Me.ToolStripDropDownButton3 = New System.Windows.Forms.ToolStripDropDownButton
         Me.ThickSimpleLinesMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.ThickTrendLinesMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.ThickSpiralMenu = New System.Windows.Forms.ToolStripMenuItem
@@ -155,7 +155,7 @@ Partial Class Form1
         '
         Me.ToolStrip1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolStripSeparator5, Me.btnUndo, Me.btnCrop, Me.toolStripSeparator8, Me.ToolStripSplitButton1, Me.ToolStripDropDownButton1, Me.ToolStripSeparator6, Me.btnLine, Me.btnCircle, Me.btnSpiral, Me.btnTrend, Me.toolStripSeparator4, Me.btnSave, Me.btnPrint, Me.toolStripSeparator7, Me.ToolStripDropDownButton2, Me.ToolStripSeparator9})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolStripSeparator5, Me.btnUndo, Me.btnCrop, Me.toolStripSeparator8, Me.ToolStripDropDownButton3, Me.ToolStripDropDownButton1, Me.ToolStripSeparator6, Me.btnLine, Me.btnCircle, Me.btnSpiral, Me.btnTrend, Me.toolStripSeparator4, Me.btnSave, Me.btnPrint, Me.toolStripSeparator7, Me.ToolStripDropDownButton2, Me.ToolStripSeparator9})
         Me.ToolStrip1.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.VerticalStackWithOverflow
         Me.ToolStrip1.Location = New System.Drawing.Point(915, 192)
         Me.ToolStrip1.Name = "ToolStrip1"
@@ -216,15 +216,15 @@ Partial Class Form1
         Me.toolStripSeparator8.Name = "toolStripSeparator8"
         Me.toolStripSeparator8.Size = New System.Drawing.Size(33, 6)
         '
-        'ToolStripSplitButton1
+        'ToolStripDropDownButton3
         '
-        Me.ToolStripSplitButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripSplitButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ThickSimpleLinesMenu, Me.ThickTrendLinesMenu, Me.ThickSpiralMenu})
-        Me.ToolStripSplitButton1.Image = My.Resources.Resources.Thickness
-        Me.ToolStripSplitButton1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripSplitButton1.Name = "ToolStripSplitButton1"
-        Me.ToolStripSplitButton1.Size = New System.Drawing.Size(33, 20)
-        Me.ToolStripSplitButton1.Text = "Line Thickness"
+        Me.ToolStripDropDownButton3.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ToolStripDropDownButton3.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ThickSimpleLinesMenu, Me.ThickTrendLinesMenu, Me.ThickSpiralMenu})
+        Me.ToolStripDropDownButton3.Image = My.Resources.Resources.Thickness
+        Me.ToolStripDropDownButton3.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripDropDownButton3.Name = "ToolStripDropDownButton3"
+        Me.ToolStripDropDownButton3.Size = New System.Drawing.Size(33, 20)
+        Me.ToolStripDropDownButton3.Text = "Line Thickness"
         '
         'ThickSimpleLinesMenu
         '
@@ -432,7 +432,7 @@ Partial Class Form1
     Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents toolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripDropDownButton3 As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents ThickSimpleLinesMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ThickTrendLinesMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ThickSpiralMenu As System.Windows.Forms.ToolStripMenuItem

@@ -132,7 +132,7 @@ Public Class Form1
     ''' <summary>
     ''' Runs on the press, since MouseUp, which draws pts, comes before MouseClick.
     ''' </summary>
-    Private Sub Form1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub Form1_SpiralMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         Try
             If Not DrawingMode = DrawMode.SpiralDrawing Then Exit Sub
             curX = e.X
