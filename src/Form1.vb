@@ -1,7 +1,4 @@
-Imports System.Runtime.InteropServices
 Imports Microsoft.VisualBasic.PowerPacks
-Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
-Imports Microsoft.VisualBasic.PowerPacks.Printing
 
 
 ''' <summary>
@@ -273,7 +270,6 @@ Public Class Form1
     Private Sub drawSpiral()
         Try
 
-            Dim frmWait As New formWait
             Dim ptr As Point
             ' pts has 10001 entries (0 to 10000). Every entry becomes a 1x1 oval, including
             ' entries never filled, which stay at (0,0).
@@ -452,27 +448,11 @@ Public Class Form1
         If rect.Width = 0 Or rect.Height = 0 Then Exit Sub
 
         Dim desktopHWnd As Int32 = GetDesktopWindow
-        Dim desktopDC As IntPtr
-        Dim mDCbmp As IntPtr
-        Dim hDC As IntPtr
-        desktopDC = GetWindowDC(desktopHWnd)
-        hDC = CreateCompatibleDC(desktopDC)
-        mDCbmp = CreateCompatibleBitmap(desktopDC, MyScreen.Width, MyScreen.Height)
         Dim gDC As Int32 = GetWindowDC(desktopHWnd)
-        Dim img As Image
-        Dim p As New Point(1, 1)
-        Dim screenRect As Rectangle = Screen.GetBounds(p)
-        Dim width As Int32
-        Dim hight As Int32
-        width = MyScreen.Width
-        hight = MyScreen.Height
 
         Dim objBmp As New Bitmap(rect.Width, rect.Height)
         Dim objGraphics As Graphics = Graphics.FromImage(objBmp)
         Dim gDCb As IntPtr = objGraphics.GetHdc
-        Dim CImg As New Bitmap(width, hight)
-        Dim g As Graphics = Graphics.FromImage(objBmp)
-        Dim newDC As IntPtr = g.GetHdc
         Try
 
             ' Pushes the current background at the old upper bound, then grows the array by one.
@@ -480,25 +460,18 @@ Public Class Form1
             Dim Lb As Integer = Backgrounds.GetUpperBound(0)
             ReDim Preserve Backgrounds(Lb + 1)
             Backgrounds(Lb) = Me.BackgroundImage
-            ' Same SRCCOPY raster operation as sc_bitblt. The source offset is rect's position in
-            ' screen coordinates, because gDC belongs to the desktop window.
-            BitBlt(gDCb, 0, 0, rect.Width, rect.Height, gDC, rect.Left, rect.Top, (13369376))
+            ' The source offset is rect's position in screen coordinates, because gDC belongs to
+            ' the desktop window.
+            BitBlt(gDCb, 0, 0, rect.Width, rect.Height, gDC, rect.Left, rect.Top, CopyPixelOperation.SourceCopy)
             ' With the stretch layout, the small crop is enlarged to fill the form, which gives
             ' the zoom.
             Me.BackgroundImage = objBmp
             objGraphics.ReleaseHdc(gDCb)
-
-            g.ReleaseHdc(newDC)
         Catch ex As Exception
             ReportError("Form1 CropImage  line: " & Erl() & " ", ex)
         Finally
             ReleaseDC(desktopHWnd, gDC)
-            ReleaseDC(desktopHWnd, desktopDC)
-            DeleteDC(hDC)
-            DeleteObject(mDCbmp)
-            CImg.Dispose()
             objGraphics.Dispose()
-            g.Dispose()
         End Try
 
     End Sub
@@ -639,12 +612,11 @@ Public Class Form1
         Catch ex As Exception
             ReportError("Form1 btnSave_Click  line: " & Erl() & " ", ex)
         End Try
-        Exit Sub
     End Sub
 
     Private Sub FeedbackMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FeedbackMenu.Click
         Me.WindowState = FormWindowState.Minimized
-        Process.Start("http://www.chartsoftware.example/feedback.aspx?Product=" & Me.ProductName & " " & My.Application.Info.Version.Major & "." & CType(My.Application.Info.Version.Minor, Int32))
+        Process.Start("http://www.chartsoftware.example/feedback.aspx?Product=" & Me.ProductName & " " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor)
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click

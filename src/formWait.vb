@@ -1,6 +1,0 @@
-''' <summary>
-''' A plain "please wait" window.
-''' </summary>
-Public Class formWait
-
-End Class
